@@ -198,4 +198,24 @@ Public Class FormTests
     Assert.Equal(4, MultiRep.My.Settings.Encode)
   End Sub
 
+  <Fact()> Public Sub Help_AsksTheViewerForWindowHtmlInTheBuiltHelpFile()
+    Dim viewer = Path.Combine(dir, "viewer")
+    Dim asked = Path.Combine(dir, "asked")
+    File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "pwd > '" & asked & ".tmp'; echo ""$1"" >> '" & asked & ".tmp'; mv '" & asked & ".tmp' '" & asked & "'" & vbLf)
+    Process.Start("chmod", "+x " & viewer).WaitForExit()
+    Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
+    Dim exeDir = Path.GetDirectoryName(GetType(MultiRep.frmMain).Assembly.Location)
+    Environment.CurrentDirectory = exeDir
+    RunProgram(Sub(main) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.lblHelp, {EventArgs.Empty}))
+    For i = 1 To 100
+      If File.Exists(asked) Then Exit For
+      Threading.Thread.Sleep(100)
+    Next
+    Dim lines = File.ReadAllLines(asked)
+    Dim parts = lines(1).Replace("\", "/").Split({"::"}, StringSplitOptions.None)
+    Assert.Equal(Path.Combine(exeDir, "MultiRep.chm"), Path.GetFullPath(Path.Combine(lines(0), parts(0))))
+    Assert.Equal("/window.html", parts(1))
+    Dim list = Process.Start(New ProcessStartInfo("enum_chmLib", parts(0)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Assert.Contains(vbTab & "/window.html", list.StandardOutput.ReadToEnd())
+  End Sub
 End Class
