@@ -2,19 +2,6 @@
 Partial Class frmReport
   Inherits System.Windows.Forms.Form
 
-  <System.Diagnostics.DebuggerNonUserCode()> _
-  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-    Try
-      If disposing AndAlso components IsNot Nothing Then
-        components.Dispose()
-      End If
-    Finally
-      MyBase.Dispose(disposing)
-    End Try
-  End Sub
-
-  Private components As System.ComponentModel.IContainer
-
   <System.Diagnostics.DebuggerStepThrough()> _
   Private Sub InitializeComponent()
     Me.lstReport = New System.Windows.Forms.ListBox()

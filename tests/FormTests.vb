@@ -13,40 +13,33 @@ Public Class FormTests
     Directory.Delete(dir, True)
   End Sub
 
-  ' プログラムを Main から起動し、メイン ウィンドウが開いたら job を実行してから閉じる
-  Private Sub RunProgram(ByVal job As Action(Of MultiRep.frmMain))
+  ' match に合うフォームが開いたら一度だけ act に渡し、まだ開いていれば閉じる。失敗は RunProgram の後で投げ直す。
+  Private Sub WhenOpen(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
     Dim t As New Timer() With {.Interval = 100}
     AddHandler t.Tick, Sub()
-                         Dim main = Application.OpenForms.OfType(Of MultiRep.frmMain)().FirstOrDefault()
-                         If main Is Nothing Then Exit Sub
+                         Dim opened = Application.OpenForms.Cast(Of Form)().FirstOrDefault(match)
+                         If opened Is Nothing Then Exit Sub
                          t.Dispose()
                          Try
-                           job(main)
+                           act(opened)
                          Catch ex As Exception
                            failure = If(failure, ex)
                          End Try
-                         If Not main.IsDisposed Then main.Close()
+                         If opened.Visible Then opened.Close()
                        End Sub
     t.Start()
-    GetType(MultiRep.frmMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+  End Sub
+
+  ' プログラムを Main から起動し、メイン ウィンドウが開いたら job を実行する
+  Private Sub RunProgram(ByVal job As Action(Of MultiRep.frmMain))
+    WhenOpen(Function(f) TypeOf f Is MultiRep.frmMain, Sub(f) job(f))
+    GetType(MultiRep.frmMain).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
     If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
   End Sub
 
-  ' 次に開くモーダルのボックス（MsgBox、ShowDialog）を answer に渡す。answer が閉じる。
+  ' 次に開くモーダルのボックス（MsgBox、ShowDialog）を answer に渡す
   Private Sub Answer(ByVal answer As Action(Of Form))
-    Dim t As New Timer() With {.Interval = 100}
-    AddHandler t.Tick, Sub()
-                         Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                         If box Is Nothing Then Exit Sub
-                         t.Dispose()
-                         Try
-                           answer(box)
-                         Catch ex As Exception
-                           failure = If(failure, ex)
-                           box.Close()
-                         End Try
-                       End Sub
-    t.Start()
+    WhenOpen(Function(f) f.Modal AndAlso f.Visible, answer)
   End Sub
 
   ' MsgBox の見出しと本文（Mono の MessageBox フォームは本文を非公開フィールドに持つ）
@@ -76,7 +69,7 @@ Public Class FormTests
                  main.Bounds = New Rectangle(50, 60, 520, 600)
                  main.txtFolder.Text = dir : main.txtSearch.Text = "x"
                  main.rdoEuc.Checked = True : main.chkSubFolder.Checked = False
-                 Answer(Sub(box) box.Close())
+                 Answer(Sub(box) Assert.Equal("完了", box.Text))
                  main.btnExec.PerformClick()
                  main.btnQuit.PerformClick()
                  Assert.True(main.IsDisposed)
@@ -129,10 +122,7 @@ Public Class FormTests
                  For Each c In {({"", "a", "フォルダが選択されていません"}), ({dir & "/none", "a", "指定されたフォルダが存在しません"}), ({dir, "", "検索文字列が指定されていません"})}
                    main.txtFolder.Text = c(0) : main.txtSearch.Text = c(1) : main.txtReplace.Text = "X"
                    Dim shown As String = Nothing
-                   Answer(Sub(box)
-                            shown = MsgText(box)
-                            box.Close()
-                          End Sub)
+                   Answer(Sub(box) shown = MsgText(box))
                    main.btnExec.PerformClick()
                    Assert.Equal("エラー:" & c(2), shown)
                  Next
@@ -186,10 +176,7 @@ Public Class FormTests
                                 Tuple.Create(main.rdoEuc, Encoding.GetEncoding(51932))}
                    File.WriteAllText(target, "日本語 foo", c.Item2)
                    c.Item1.Checked = True
-                   Answer(Sub(box)
-                            shown = MsgText(box)
-                            box.Close()
-                          End Sub)
+                   Answer(Sub(box) shown = MsgText(box))
                    main.btnExec.PerformClick()
                    Assert.Equal(c.Item2.GetPreamble().Concat(c.Item2.GetBytes("日本語 ばー")), File.ReadAllBytes(target))
                  Next
