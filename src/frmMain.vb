@@ -76,80 +76,84 @@ Public Class frmMain
     ' Blocks input while the loop runs on the UI thread.
     Me.Enabled = False
 
-    ReDim extFilter(0)
-    extFilter(0) = "*.*"
-    ' 拡張子フィルタ
-    extList = extFilter
-    If chkExtention.Checked = True AndAlso txtExtention.Text.Trim.Equals(String.Empty) = False Then
-      ' The text is split on single spaces without trimming first, so "txt  vb" gives "*.txt",
-      ' "*." and "*.vb".
-      extList = Split(txtExtention.Text, " ")
-      For i = 0 To UBound(extList)
-        extList(i) = "*." & extList(i).Trim
+    Try
+      ReDim extFilter(0)
+      extFilter(0) = "*.*"
+      ' 拡張子フィルタ
+      extList = extFilter
+      If chkExtention.Checked = True AndAlso txtExtention.Text.Trim.Equals(String.Empty) = False Then
+        ' Empty entries from repeated or trailing spaces are dropped, so "txt  vb " gives "*.txt" and "*.vb".
+        extList = txtExtention.Text.Split(New String() {" "}, StringSplitOptions.RemoveEmptyEntries)
+        For i = 0 To UBound(extList)
+          extList(i) = "*." & extList(i).Trim
+        Next
+      End If
+
+      ' オプション設定
+      sOption = If(chkSubFolder.Checked = True, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly)
+      ' 対象ファイル取得
+      ReDim allFiles(-1)
+      For Each extention In extList
+        ' A file matched by two patterns, such as "txt txt", is listed once.
+        extFiles = Directory.EnumerateFiles(txtFolder.Text, extention, sOption).ToArray()
+        allFiles = allFiles.Union(extFiles).ToArray()
       Next
-    End If
+      ' Sorted so the report lists files in path order.
+      Array.Sort(allFiles)
 
-    ' オプション設定
-    sOption = If(chkSubFolder.Checked = True, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly)
-    ' 対象ファイル取得
-    ReDim allFiles(-1)
-    For Each extention In extList
-      ' A file matched by two patterns, such as "txt txt", stays in the list once per match.
-      extFiles = Directory.EnumerateFiles(txtFolder.Text, extention, sOption).ToArray()
-      allFiles = allFiles.Concat(extFiles).ToArray()
-    Next
-    ' Sorted so the report lists files in path order.
-    Array.Sort(allFiles)
+      ' ファイル数
+      cntAll = allFiles.Count()
+      cntReplace = 0
 
-    ' ファイル数
-    cntAll = allFiles.Count()
-    cntReplace = 0
-
-    ' ファイル検索ループ
-    For Each targetFile In allFiles
-      fAttr = File.GetAttributes(targetFile)
-      bReadOnly = ((fAttr And FileAttributes.ReadOnly) = FileAttributes.ReadOnly)
-      ' 読取専用のファイル
-      If chkReadOnly.Checked = False AndAlso bReadOnly = True Then
-        Message.Add("スキップ (読取専用): " & GetRelativePath(targetFile))
-        Continue For
-      End If
-
-      ' ファイルオープン
-      txtSource = File.ReadAllText(targetFile, SelectedEncode)
-
-      ' 文字列置換
-      txtDest = txtSource.Replace(txtSearch.Text, txtReplace.Text)
-      ' 文字列置換なし
-      If txtSource.Equals(txtDest) Then
-        Message.Add("処理なし: " & GetRelativePath(targetFile))
-        Continue For
-      Else
-        ' 読み込み専用解除
-        If chkReadOnly.Checked = True AndAlso bReadOnly = True Then
-          ' Only the ReadOnly bit is cleared and other attributes are kept. It is not set back
-          ' after writing.
-          File.SetAttributes(targetFile, (fAttr And (Not FileAttributes.ReadOnly)))
+      ' ファイル検索ループ
+      For Each targetFile In allFiles
+        fAttr = File.GetAttributes(targetFile)
+        bReadOnly = ((fAttr And FileAttributes.ReadOnly) = FileAttributes.ReadOnly)
+        ' 読取専用のファイル
+        If chkReadOnly.Checked = False AndAlso bReadOnly = True Then
+          Message.Add("スキップ (読取専用): " & GetRelativePath(targetFile))
+          Continue For
         End If
-        ' 文字列書き込み
-        File.WriteAllText(targetFile, txtDest, SelectedEncode)
-        Message.Add("置換済: " & GetRelativePath(targetFile))
-        cntReplace = cntReplace + 1
+
+        ' ファイルオープン
+        txtSource = File.ReadAllText(targetFile, SelectedEncode)
+
+        ' 文字列置換
+        txtDest = txtSource.Replace(txtSearch.Text, txtReplace.Text)
+        ' 文字列置換なし
+        If txtSource.Equals(txtDest) Then
+          Message.Add("処理なし: " & GetRelativePath(targetFile))
+          Continue For
+        Else
+          ' 読み込み専用解除
+          If chkReadOnly.Checked = True AndAlso bReadOnly = True Then
+            ' Only the ReadOnly bit is cleared and other attributes are kept. It is not set back
+            ' after writing.
+            File.SetAttributes(targetFile, (fAttr And (Not FileAttributes.ReadOnly)))
+          End If
+          ' 文字列書き込み
+          File.WriteAllText(targetFile, txtDest, SelectedEncode)
+          Message.Add("置換済: " & GetRelativePath(targetFile))
+          cntReplace = cntReplace + 1
+        End If
+      Next
+      Message.Add(" ")
+      ' cntAll also counts skipped and unchanged files.
+      Message.Add(cntAll.ToString & "件中" & cntReplace.ToString & "件の置換を実行")
+
+      ' レポート表示チェック
+      If chkReport.Checked = True Then
+        My.Forms.frmReport.Message = Message
+        My.Forms.frmReport.ShowDialog()
+      Else
+        MsgBox("置換処理完了", MsgBoxStyle.Information, "完了")
       End If
-    Next
-    Message.Add(" ")
-    ' cntAll also counts skipped and unchanged files.
-    Message.Add(cntAll.ToString & "件中" & cntReplace.ToString & "件の置換を実行")
 
-    ' レポート表示チェック
-    If chkReport.Checked = True Then
-      My.Forms.frmReport.Message = Message
-      My.Forms.frmReport.ShowDialog()
-    Else
-      MsgBox("置換処理完了", MsgBoxStyle.Information, "完了")
-    End If
-
-    Me.Enabled = True
+    Catch ex As Exception
+      MsgBox(ex.Message, MsgBoxStyle.Exclamation, "エラー")
+    Finally
+      Me.Enabled = True
+    End Try
     ' オプション保存
     SaveOptions()
   End Sub
@@ -240,9 +244,8 @@ Public Class frmMain
   End Function
 
   Private Function GetRelativePath(ByVal Path As String) As String
-    ' With folder "C:\work", "C:\work\a\b.txt" becomes "a\b.txt". If the folder text already ends
-    ' in "\", nothing matches and the full path is kept.
-    Return Path.Replace(txtFolder.Text & "\", "")
+    ' With folder "C:\work" or "C:\work\", "C:\work\a\b.txt" becomes "a\b.txt", and with "C:\", "C:\a.txt" becomes "a.txt".
+    Return Path.Replace(txtFolder.Text.TrimEnd("\"c) & "\", "")
   End Function
 
 End Class

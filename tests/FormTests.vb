@@ -13,7 +13,7 @@ Public Class FormTests
     Directory.Delete(dir, True)
   End Sub
 
-  ' match に合うフォームが開いたら一度だけ act に渡し、まだ開いていれば閉じる。失敗は RunProgram の後で投げ直す。
+  ' match に合うフォームが開いたら一度だけ act に渡し、まだ開いていれば閉じる（Mono は無効なフォームを閉じないので有効に戻す）。失敗は RunProgram の後で投げ直す。
   Private Sub WhenOpen(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
     Dim t As New Timer() With {.Interval = 100}
     AddHandler t.Tick, Sub()
@@ -25,7 +25,7 @@ Public Class FormTests
                          Catch ex As Exception
                            failure = If(failure, ex)
                          End Try
-                         If opened.Visible Then opened.Close()
+                         If opened.Visible Then opened.Enabled = True : opened.Close()
                        End Sub
     t.Start()
   End Sub
@@ -152,6 +152,14 @@ Public Class FormTests
                           End Sub)
                    main.btnExec.PerformClick()
                  Next
+                 ' 開けないファイルで止まったら、エラーを表示してウィンドウはまた使える
+                 Using File.Open(Path.Combine(dir, "a.txt"), FileMode.Open, FileAccess.Read, FileShare.None)
+                   Dim shown As String = Nothing
+                   Answer(Sub(box) shown = MsgText(box))
+                   main.btnExec.PerformClick()
+                   Assert.StartsWith("エラー:", shown)
+                 End Using
+                 Assert.True(main.Enabled)
                End Sub)
     Dim p = dir & "/"
     Assert.Equal({"置換済: " & p & "a.txt", "置換済: " & p & "b.vb", "処理なし: " & p & "n.txt", "スキップ (読取専用): " & p & "r.txt",
