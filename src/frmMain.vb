@@ -29,7 +29,6 @@ Public Class frmMain
     ' フォルダ選択
     fbdFolder.SelectedPath = txtFolder.Text
     If fbdFolder.ShowDialog() = Windows.Forms.DialogResult.OK Then txtFolder.Text = fbdFolder.SelectedPath
-    Exit Sub
   End Sub
 
   Private Sub chkExtention_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtention.CheckedChanged
@@ -183,7 +182,6 @@ Public Class frmMain
     chkExtention.Checked = My.Settings.SelExt
     txtExtention.Text = My.Settings.ExtList
     chkReport.Checked = My.Settings.ShowReport
-    Exit Sub
   End Sub
 
   ''' <summary>
