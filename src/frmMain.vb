@@ -51,8 +51,7 @@ Public Class frmMain
     Dim txtDest As String           ' 置換結果
     Dim fAttr As FileAttributes     ' ファイル属性
     Dim bReadOnly As Boolean        ' 読み取り専用フラグ
-    Dim extFilter() As String       ' 指定拡張子
-    Dim extList() As String
+    Dim extList() As String         ' 指定拡張子
 
     Dim cntAll As Integer           ' 全体ファイル数
     Dim cntReplace As Integer       ' 置換ファイル数
@@ -60,7 +59,6 @@ Public Class frmMain
 
     Dim Message As New List(Of String)
     Dim allFiles() As String
-    Dim extFiles() As String
     Dim sOption As System.IO.SearchOption
     Dim extention As String
     Dim i As Integer
@@ -76,10 +74,8 @@ Public Class frmMain
     Me.Enabled = False
 
     Try
-      ReDim extFilter(0)
-      extFilter(0) = "*.*"
       ' 拡張子フィルタ
-      extList = extFilter
+      extList = New String() {"*.*"}
       If chkExtention.Checked = True AndAlso txtExtention.Text.Trim.Equals(String.Empty) = False Then
         ' Empty entries from repeated or trailing spaces are dropped, so "txt  vb " gives "*.txt" and "*.vb".
         extList = txtExtention.Text.Split(New String() {" "}, StringSplitOptions.RemoveEmptyEntries)
@@ -94,8 +90,7 @@ Public Class frmMain
       ReDim allFiles(-1)
       For Each extention In extList
         ' A file matched by two patterns, such as "txt txt", is listed once.
-        extFiles = Directory.EnumerateFiles(txtFolder.Text, extention, sOption).ToArray()
-        allFiles = allFiles.Union(extFiles).ToArray()
+        allFiles = allFiles.Union(Directory.EnumerateFiles(txtFolder.Text, extention, sOption)).ToArray()
       Next
       ' Sorted so the report lists files in path order.
       Array.Sort(allFiles)
